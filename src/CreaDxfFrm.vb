@@ -1,0 +1,271 @@
+Public Class CreaDxfFrm
+
+    Private Sub CreaDxfFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' A zero means no stored value, so the box is left empty.
+        If ScalaL <> 0 Then ScalaLTxt.Text = Format(ScalaL, "0.00")
+        If ScalaM <> 0 Then ScalaMTxt.Text = Format(ScalaM, "0.00")
+        If ScalaV <> 0 Then ScalaVTxt.Text = Format(ScalaV, "0.00")
+        If ScalaAbb <> 0 Then ScalaAbbTxt.Text = Format(ScalaAbb, "0")
+        If Dist <> 0 Then DistTxt.Text = Format(Dist, "0.00")
+    End Sub
+
+    Private Sub OkBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkBtn.Click
+        Dim ScalaA As Single, ScalaMo As Single, ScalaVa As Single, Distanza As Single, ScalaAb As Single
+        Dim FileSal As System.Windows.Forms.SaveFileDialog
+        ScalaA = Val(VirgPunt(ScalaLTxt.Text))
+        ScalaMo = Val(VirgPunt(ScalaMTxt.Text))
+        ScalaVa = Val(VirgPunt(ScalaVTxt.Text))
+        ScalaAb = Val(VirgPunt(ScalaAbbTxt.Text))
+        Distanza = Val(VirgPunt(DistTxt.Text))
+        ' The scales become divisors below, so zero is rejected. Val returns 0 for empty or
+        ' non-numeric text, and the dialog stays open. Distance is not checked.
+        If ScalaA <= 0 Or ScalaMo <= 0 Or ScalaVa <= 0 Or ScalaAb <= 0 Then
+            MsgBox("Attenzione: la scala deve essere un numero positivo")
+            Exit Sub
+        End If
+        ' DatiDaSalvare is raised only when a value actually changes.
+        If ScalaA <> ScalaL Then
+            ScalaL = ScalaA
+            DatiDaSalvare = True
+        End If
+        If ScalaMo <> ScalaM Then
+            ScalaM = ScalaMo
+            DatiDaSalvare = True
+        End If
+        If ScalaVa <> ScalaV Then
+            ScalaV = ScalaVa
+            DatiDaSalvare = True
+        End If
+        If ScalaAb <> ScalaAbb Then
+            ScalaAbb = ScalaAb
+            DatiDaSalvare = True
+        End If
+        If Distanza <> Dist Then
+            Dist = Distanza
+            DatiDaSalvare = True
+        End If
+        'apre la finestra di dialogo di salvataggio file
+        FileSal = New SaveFileDialog
+        FileSal.Filter = "Nome del file in cui scrivere (*.dxf)|*.dxf"
+        FileSal.ShowDialog()
+        ' Cancelling leaves FileName empty, so no file is written. The new scales are kept and the
+        ' form still closes.
+        If FileSal.FileName <> "" Then
+            FileDxf = FileSal.FileName
+            CreaFileDxf()
+        End If
+        Me.Close()
+    End Sub
+
+
+    Private Sub EscBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EscBtn.Click
+        Me.Close()
+    End Sub
+
+    Private Sub CreaFileDxf()
+        'In questa routine crea il file DXF e analizza
+        'tutti i casi possibili, per rendere più veloce l'interazione
+        'grafica. I metodi utilizzati sono gli stessi della routine
+        'di visualizzazione ma in questo caso si scrivono le coordinate
+        'dei punti da rappresentare. La chiamata delle procedure differisce
+        'dalle routine in versione VB che, invece tracciano le linee
+        'Qui si utilizza numRig che serve come indicatore di riga,
+        'mentre RigTxT() rappresenta la variabile che ha tutte le righe
+        'che saranno scritte nel dxf. Difatti, alcune routine
+        'possono emettere più righe che sono comunque utili ai
+        'cad che leggeranno questo file.
+
+        Dim i As Integer, j As Short
+        Dim numcx As Short, numRig As Integer, numFile As Short
+        ' numRig is 0 here, so the array starts with only index 0.
+        Dim RigTxT(numRig) As String
+        Dim x1 As Single, x2 As Single, y1 As Single, y2 As Single, sca As Single, Passo As Single
+        Dim Vpil(nPil, nCC) As Short, VpilD(nPil, nCC) As Short
+        'Calcola nell'array le ascisse delle sezioni dove si trovano gli appoggi
+        Dim P1 As Single, P2 As Single
+        Dim xAsc(nPil) As Single, Dxasc As Single
+        xAsc(1) = 0
+        For j = 2 To nPil
+            ' Support abscissas accumulate the span lengths times 100. Spans 4 and 5 give 0, 400,
+            ' 900.
+            xAsc(j) = Ltra(j - 1) * 100 + xAsc(j - 1)
+        Next
+        'scala usate nel grafico dxf
+        Dxasc = 100                 'coordinata verticale dell'asse x
+        Passo = 0.05 'cm            'ogni quanto cambia il momento durante
+        'l'integrazione numerica
+        'inizio caricamento array delle coordinate
+        AggiungiRiga("0", numRig, RigTxT)
+        AggiungiRiga("SECTION", numRig, RigTxT)
+        AggiungiRiga("2", numRig, RigTxT)
+        AggiungiRiga("ENTITIES", numRig, RigTxT)
+
+        'Comincia con i momenti
+        sca = ScalaL / ScalaM
+        'disegna prima la linea base
+        LineDxf(xAsc(1), Dxasc, xAsc(nPil) + Ltra(nPil) * 100, Dxasc, numRig, RigTxT)
+        For numcx = 1 To nCC    'Per tutti i casi di carriaggio
+            x1 = Trave.Z(j - 1) * 100
+            y1 = CondCar(numcx).M(j - 1) + Dxasc
+            If numcx = 1 Then      'primo caso di carico disegna le linee
+                If y1 <> 0 Then
+                    LineDxf(x1, Dxasc, x1, y1, numRig, RigTxT)
+                End If
+            Else
+                If Mpil(j, numcx) <> Mpil(j - 1, numcx) Then
+                    LineDxf(x1, -Mpil(j - 1, numcx) * sca + Dxasc, x1, y1, numRig, RigTxT)
+                End If
+            End If
+            For j = 1 To Trave.nPun
+                x1 = x2
+                y1 = y2
+                x2 = Trave.Z(j) * 100
+                y2 = CondCar(numcx).M(j) + Dxasc
+                LineDxf(x1, y1, x2, y2, numRig, RigTxT)
+            Next
+        Next
+        'disegna i tagli
+        'Comincia con la linea base
+        sca = ScalaL / ScalaV
+        ' The shear axis sits Dist*ScalaL below the moment axis. Example: Dist = 2, ScalaL = 50
+        ' moves it from 100 to 0.
+        Dxasc = Dxasc - Dist * ScalaL
+        LineDxf(xAsc(1), Dxasc, xAsc(nPil) + Ltra(nPil) * 100, Dxasc, numRig, RigTxT)
+        For numcx = 1 To nCC
+            For j = 1 To nPil
+                P1 = 0
+                x1 = xAsc(j)
+                y1 = Vpil(j, numcx) * sca + Dxasc
+                If j = 1 Then      'prima campata
+                    If Vpil(j, numcx) <> 0 Then
+                        LineDxf(x1, Dxasc, x1, y1, numRig, RigTxT)
+                    End If
+                Else
+                    If Vpil(j, numcx) <> VpilD(j - 1, numcx) Then
+                        LineDxf(x1, VpilD(j - 1, numcx) * sca + Dxasc, x1, y1, numRig, RigTxT)
+                    End If
+                End If
+                ' Walks the span in Passo steps, so a span of 4 gives 80 segments.
+                Do
+                    'Controllo taglio destra
+                    P2 = P1 + Passo
+                    ' Clamping the last step makes P2 exactly equal Ltra(j), which the Until test
+                    ' needs. Without it, accumulated Passo steps could overshoot and never compare
+                    ' equal.
+                    If P2 > Ltra(j) Then P2 = Ltra(j)
+                    x2 = xAsc(j) + P2 * 100
+                    'Chiama la routine che disegna le linee
+                    LineDxf(x1, y1, x2, y2, numRig, RigTxT)
+                    P1 = P2
+                    x1 = x2
+                    y1 = y2
+                Loop Until P2 = Ltra(j)
+                If j = 50 Then  'ultima campata
+                    If VpilD(j, numcx) <> 0 Then
+                        LineDxf(x1, Dxasc, x1, y1, numRig, RigTxT)
+                    End If
+                End If
+            Next  'Pila campata
+        Next     'Caso di carico
+        AggiungiRiga("0", numRig, RigTxT)
+        AggiungiRiga("ENDSEC", numRig, RigTxT)
+        AggiungiRiga("0", numRig, RigTxT)
+        AggiungiRiga("EOF", numRig, RigTxT)
+        numFile = FreeFile()
+        ' Output mode replaces any existing file of that name.
+        FileOpen(numFile, FileDxf, OpenMode.Output)
+        ' Starts at 1 because row 0 is never filled.
+        For i = 1 To numRig
+            PrintLine(numFile, RigTxT(i))
+        Next
+        FileClose(numFile)
+        'Fine caricamento
+
+    End Sub
+    ''' <summary>
+    ''' Group 8 puts the line on layer "0". Groups 10/20 are the start point and 11/21 the end
+    ''' point. Str always writes "." as the decimal separator, whatever the culture.
+    ''' </summary>
+    Private Sub LineDxf(ByVal x1, ByVal y1, ByVal x2, ByVal y2, ByRef numRig, ByRef RigTxT())
+        'Aggiunge la riga in formato DXF per disegnare una linea tra i punti (x1,y1) e (x2,y2)
+        AggiungiRiga("0", numRig, RigTxT)
+        AggiungiRiga("LINE", numRig, RigTxT)
+        AggiungiRiga("8", numRig, RigTxT)
+        AggiungiRiga("0", numRig, RigTxT)
+        AggiungiRiga("10", numRig, RigTxT)
+        AggiungiRiga(Str(x1), numRig, RigTxT)
+        AggiungiRiga("20", numRig, RigTxT)
+        AggiungiRiga(Str(y1), numRig, RigTxT)
+        AggiungiRiga("11", numRig, RigTxT)
+        AggiungiRiga(Str(x2), numRig, RigTxT)
+        AggiungiRiga("21", numRig, RigTxT)
+        AggiungiRiga(Str(y2), numRig, RigTxT)
+    End Sub
+
+    Private Function Mtria(ByVal z As Single, ByVal lung As Single, ByVal q As Single, ByVal M As Single) As Single
+        'Calcola il momento corrente, interpolando tra le condizioni al contorno
+        'z = ascissa
+        'lung=lunghezza della campata
+        'q=carico distribuito
+        'M= momento al primo estremo della campata (estremo interno cioè verso cntro trave)
+        'formula di interpolazione funziona per le travi appoggiate/appoggiate
+        Const pi As Single = 3.1416
+        Dim MR1 As Single, d As Single
+        ' lung must be non-zero; with Single a zero gives Infinity or NaN rather than an error.
+        d = z / lung
+        ' Gives 0 at d = 0 and M at d = 1. Example: M = 0, q = 6, lung = 4, d = 0.5 gives
+        ' 6*16/6*(0.5-0.125) = 6.
+        MR1 = M * d + q * lung ^ 2 / 6 * (d - d ^ 3)
+        Mtria = MR1
+    End Function
+    Private Function Mtrap(ByVal z As Single, ByVal lung As Single, ByVal Qs As Single, ByVal Qd As Single, ByVal Ms As Single, ByVal Md As Single) As Single
+        'Calcola il momento corrente, interpolando tra le condizioni al contorno, applicando un carico trapezio
+        'z = ascissa
+        'lung=lunghezza della campata
+        'Qs,Qd=carichi distribuito a sinistra e a destra
+        'Ms,Md= momenti alle estremita della campata
+        'formula di interpolazione funziona per le travi appoggiate/appoggiate
+        Const pi As Single = 3.1416
+        ' Superposes two triangular loads: the right one is measured from the left end, and the
+        ' left one is mirrored through lung - z. The result equals Ms at z = 0 and Md at z = lung.
+        Mtrap = Mtria(z, lung, Qd, Md) + Mtria(lung - z, lung, Qs, Ms)
+    End Function
+
+    Private Function Vtrap(ByVal z As Single, ByVal lung As Single, ByVal Qs As Single, ByVal Qd As Single, ByVal Ms As Single, ByVal Md As Single) As Single
+        'Calcola il taglio corrente, interpolando tra le condizioni al contorno, applicando un carico trapezio
+        'z = ascissa
+        'lung=lunghezza della campata
+        'Qs,Qd=carichi distribuito a sinistra e a destra
+        'Ms,Md= momenti alle estremita della campata
+        'formula di interpolazione funziona per le travi appoggiate/appoggiate
+        Const pi As Single = 3.1416
+        ' Mtria'(lung - z) differentiates with a sign flip from the mirrored abscissa, so the
+        ' left-load term is subtracted here. This keeps Vtrap equal to minus the derivative of
+        ' Mtrap.
+        Vtrap = Vtria(z, lung, Qd, Md) - Vtria(lung - z, lung, Qs, Ms)
+    End Function
+    Private Function Vtria(ByVal z As Single, ByVal lung As Single, ByVal q As Single, ByVal M As Single) As Single
+        'Calcola il taglio corrente, interpolando tra le condizioni al contorno
+        'z = ascissa
+        'lung=lunghezza della campata
+        'q=carico distribuito
+        'M= momento al primo estremo della campata (estremo interno cioè verso cntro trave)
+        'formula di interpolazione funziona per le travi appoggiate/appoggiate
+        Const pi As Single = 3.1416
+        Dim ge As Single, d As Single
+        d = z / lung
+        ' Equals minus the derivative of Mtria over z, so the shear sign is V = -dM/dz. The value
+        ' is constant only when q is zero.
+        ge = -M / lung - q * lung / 6 * (1 - 3 * d ^ 2)
+        Vtria = ge
+    End Function
+
+    Private Sub AggiungiRiga(ByVal RigaCorr As String, ByRef numRig As Integer, ByRef RigTxT() As String)
+        'Aggiunge una riga all'elenco delle righe da scrivere nel file DXF
+        numRig = numRig + 1
+        ' The array grows by one on every row, and index 0 is never filled.
+        ReDim Preserve RigTxT(numRig)
+        RigTxT(numRig) = RigaCorr
+    End Sub
+
+End Class
