@@ -54,7 +54,7 @@ Module Main
     Public Structure Testo
         Dim NumRighe As Int32
         Dim RigaCorr As Int32
-        Dim a() As String
+        Dim Righe() As String
     End Structure
 
     Public ScalaL, ScalaM, ScalaV, ScalaAbb, Dist As Single
@@ -173,4 +173,55 @@ Module Main
             DGV.Rows.RemoveAt(0)
         Next
     End Sub
+    ''' <summary>
+    ''' Empties the text before each new report.
+    ''' </summary>
+    Public Sub ResetTesto(ByRef T As Testo)
+        T.NumRighe = 0
+        ReDim T.Righe(-1)
+    End Sub
+
+    Public Sub AggiungiRiga(ByRef T As Testo, ByVal Riga As String)
+        ReDim Preserve T.Righe(T.NumRighe)
+        T.Righe(T.NumRighe) = Riga
+        T.NumRighe = T.NumRighe + 1
+    End Sub
+
+    ''' <summary>
+    ''' Writes the lines, in order, to the file NomeFile, replacing it.
+    ''' </summary>
+    Public Sub SalvaOutput(ByVal T As Testo, ByVal NomeFile As String)
+        Dim i As Int32
+        Dim nf As Integer
+        nf = FreeFile()
+        FileOpen(nf, NomeFile, OpenMode.Output)
+        For i = 0 To T.NumRighe - 1
+            PrintLine(nf, T.Righe(i))
+        Next
+        FileClose(nf)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the one numeric field of Formato (a run of # with an optional point and more #) with V,
+    ''' rounded to the field's decimals and right-aligned in its width; a wider value is never cut.
+    ''' The decimal separator is always a point.
+    ''' </summary>
+    Public Function NumFormat(ByVal Formato As String, ByVal V As Double) As String
+        Dim Inizio, Fine, nDec As Int32
+        Inizio = InStr(Formato, "#")
+        Fine = Inizio
+        While Mid(Formato, Fine + 1, 1) = "#"
+            Fine = Fine + 1
+        End While
+        If Mid(Formato, Fine + 1, 2) = ".#" Then
+            Fine = Fine + 1
+            While Mid(Formato, Fine + 1, 1) = "#"
+                Fine = Fine + 1
+                nDec = nDec + 1
+            End While
+        End If
+        Return Left(Formato, Inizio - 1) & _
+            V.ToString("F" & nDec, Globalization.CultureInfo.InvariantCulture).PadLeft(Fine - Inizio + 1) & _
+            Mid(Formato, Fine + 1)
+    End Function
 End Module
