@@ -102,15 +102,12 @@ Public Class CarichiFrm
         Me.Close()
     End Sub
     Private Sub EscBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EscBtn.Click
-
-        EliminaRighe(CarichiDgv, nPil)
-        RigheDaEliminare = False
+        ' FormClosing empties the grid, as it does for Esc and the title bar.
         Me.Close()
     End Sub
 
     Private Sub Carichi_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
-        ' This runs only when the form is closed without OK or Cancel, so rows are never removed
-        ' twice.
+        ' Ok has already emptied the grid, so rows are never removed twice.
         If RigheDaEliminare Then EliminaRighe(CarichiDgv, nPil)
         RigheDaEliminare = False
     End Sub

@@ -139,11 +139,7 @@ Public Class LungFrm
     End Sub
 
     Private Sub EscBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EscBtn.Click
-        ContrNum = False
-        'cancella le righe vuote
-        EliminaRighe(LungDgv, CShort(nPil + 1))
-        EliminaRighe(NumPDgv, nPil)
-        RigheDaEliminare = False
+        ' FormClosing empties the grids, as it does for Esc and the title bar.
         Me.Close()
     End Sub
 
