@@ -316,7 +316,7 @@ Public Class TraveFon
             PrintLine(nf, VirgPuntN(Q(cc)))
 
             For i = 1 To nPil
-                ss = Format(Fpil(i, cc), "") & ", " & VirgPuntN(Mpil(i, cc))
+                ss = VirgPuntN(Fpil(i, cc)) & ", " & VirgPuntN(Mpil(i, cc))
                 PrintLine(nf, ss)
             Next
         Next
