@@ -75,25 +75,19 @@ Public Class CreaDxfFrm
         'possono emettere più righe che sono comunque utili ai
         'cad che leggeranno questo file.
 
-        Dim i As Integer, j As Short
+        Dim i As Integer
         Dim numcx As Short, numRig As Integer, numFile As Short
         ' numRig is 0 here, so the array starts with only index 0.
         Dim RigTxT(numRig) As String
-        Dim x1 As Single, x2 As Single, y1 As Single, y2 As Single, sca As Single, Passo As Single
-        Dim Vpil(nPil, nCC) As Short, VpilD(nPil, nCC) As Short
-        'Calcola nell'array le ascisse delle sezioni dove si trovano gli appoggi
-        Dim P1 As Single, P2 As Single
-        Dim xAsc(nPil) As Single, Dxasc As Single
-        xAsc(1) = 0
-        For j = 2 To nPil
-            ' Support abscissas accumulate the span lengths times 100. Spans 4 and 5 give 0, 400,
-            ' 900.
-            xAsc(j) = Ltra(j - 1) * 100 + xAsc(j - 1)
-        Next
+        Dim sca As Single
+        Dim Dxasc As Single
+        ' The diagrams are drawn from results computed from the current data, as Salva risultati
+        ' does.
+        ResetTesto(TxtOut)
+        TraveFon.DatiInStruttura()
+        Winkler(Trave, nCC, CondCar)
         'scala usate nel grafico dxf
         Dxasc = 100                 'coordinata verticale dell'asse x
-        Passo = 0.05 'cm            'ogni quanto cambia il momento durante
-        'l'integrazione numerica
         'inizio caricamento array delle coordinate
         AggiungiRiga("0", numRig, RigTxT)
         AggiungiRiga("SECTION", numRig, RigTxT)
@@ -103,26 +97,9 @@ Public Class CreaDxfFrm
         'Comincia con i momenti
         sca = ScalaL / ScalaM
         'disegna prima la linea base
-        LineDxf(xAsc(1), Dxasc, xAsc(nPil) + Ltra(nPil) * 100, Dxasc, numRig, RigTxT)
+        LineDxf(0, Dxasc, Trave.LungT * 100, Dxasc, numRig, RigTxT)
         For numcx = 1 To nCC    'Per tutti i casi di carriaggio
-            x1 = Trave.Z(j - 1) * 100
-            y1 = CondCar(numcx).M(j - 1) + Dxasc
-            If numcx = 1 Then      'primo caso di carico disegna le linee
-                If y1 <> 0 Then
-                    LineDxf(x1, Dxasc, x1, y1, numRig, RigTxT)
-                End If
-            Else
-                If Mpil(j, numcx) <> Mpil(j - 1, numcx) Then
-                    LineDxf(x1, -Mpil(j - 1, numcx) * sca + Dxasc, x1, y1, numRig, RigTxT)
-                End If
-            End If
-            For j = 1 To Trave.nPun
-                x1 = x2
-                y1 = y2
-                x2 = Trave.Z(j) * 100
-                y2 = CondCar(numcx).M(j) + Dxasc
-                LineDxf(x1, y1, x2, y2, numRig, RigTxT)
-            Next
+            DiagrammaDxf(CondCar(numcx).M, -sca, Dxasc, numRig, RigTxT)
         Next
         'disegna i tagli
         'Comincia con la linea base
@@ -130,43 +107,17 @@ Public Class CreaDxfFrm
         ' The shear axis sits Dist*ScalaL below the moment axis. Example: Dist = 2, ScalaL = 50
         ' moves it from 100 to 0.
         Dxasc = Dxasc - Dist * ScalaL
-        LineDxf(xAsc(1), Dxasc, xAsc(nPil) + Ltra(nPil) * 100, Dxasc, numRig, RigTxT)
+        LineDxf(0, Dxasc, Trave.LungT * 100, Dxasc, numRig, RigTxT)
         For numcx = 1 To nCC
-            For j = 1 To nPil
-                P1 = 0
-                x1 = xAsc(j)
-                y1 = Vpil(j, numcx) * sca + Dxasc
-                If j = 1 Then      'prima campata
-                    If Vpil(j, numcx) <> 0 Then
-                        LineDxf(x1, Dxasc, x1, y1, numRig, RigTxT)
-                    End If
-                Else
-                    If Vpil(j, numcx) <> VpilD(j - 1, numcx) Then
-                        LineDxf(x1, VpilD(j - 1, numcx) * sca + Dxasc, x1, y1, numRig, RigTxT)
-                    End If
-                End If
-                ' Walks the span in Passo steps, so a span of 4 gives 80 segments.
-                Do
-                    'Controllo taglio destra
-                    P2 = P1 + Passo
-                    ' Clamping the last step makes P2 exactly equal Ltra(j), which the Until test
-                    ' needs. Without it, accumulated Passo steps could overshoot and never compare
-                    ' equal.
-                    If P2 > Ltra(j) Then P2 = Ltra(j)
-                    x2 = xAsc(j) + P2 * 100
-                    'Chiama la routine che disegna le linee
-                    LineDxf(x1, y1, x2, y2, numRig, RigTxT)
-                    P1 = P2
-                    x1 = x2
-                    y1 = y2
-                Loop Until P2 = Ltra(j)
-                If j = 50 Then  'ultima campata
-                    If VpilD(j, numcx) <> 0 Then
-                        LineDxf(x1, Dxasc, x1, y1, numRig, RigTxT)
-                    End If
-                End If
-            Next  'Pila campata
+            DiagrammaDxf(CondCar(numcx).V, sca, Dxasc, numRig, RigTxT)
         Next     'Caso di carico
+        'disegna gli abbassamenti, in m, con la scala in mm per cm
+        sca = ScalaL / ScalaAbb * 1000
+        Dxasc = Dxasc - Dist * ScalaL
+        LineDxf(0, Dxasc, Trave.LungT * 100, Dxasc, numRig, RigTxT)
+        For numcx = 1 To nCC
+            DiagrammaDxf(CondCar(numcx).W, -sca, Dxasc, numRig, RigTxT)
+        Next
         AggiungiRiga("0", numRig, RigTxT)
         AggiungiRiga("ENDSEC", numRig, RigTxT)
         AggiungiRiga("0", numRig, RigTxT)
@@ -181,6 +132,27 @@ Public Class CreaDxfFrm
         FileClose(numFile)
         'Fine caricamento
 
+    End Sub
+    Private Sub DiagrammaDxf(ByVal Valori() As Single, ByVal sca As Single, ByVal Dxasc As Single, ByRef numRig As Integer, ByRef RigTxT() As String)
+        'Disegna il diagramma di un caso di carico per i punti della trave, con le linee
+        'verticali dall'asse ai valori estremi diversi da zero
+        Dim j As Short
+        Dim x1 As Single, x2 As Single, y1 As Single, y2 As Single
+        x2 = Trave.Z(0) * 100
+        y2 = Valori(0) * sca + Dxasc
+        If Valori(0) <> 0 Then
+            LineDxf(x2, Dxasc, x2, y2, numRig, RigTxT)
+        End If
+        For j = 1 To Trave.nPun - 1
+            x1 = x2
+            y1 = y2
+            x2 = Trave.Z(j) * 100
+            y2 = Valori(j) * sca + Dxasc
+            LineDxf(x1, y1, x2, y2, numRig, RigTxT)
+        Next
+        If Valori(Trave.nPun - 1) <> 0 Then
+            LineDxf(x2, Dxasc, x2, y2, numRig, RigTxT)
+        End If
     End Sub
     ''' <summary>
     ''' Group 8 puts the line on layer "0". Groups 10/20 are the start point and 11/21 the end
