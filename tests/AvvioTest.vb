@@ -2,6 +2,8 @@ Public Class AvvioTest
 
     <Fact>
     Public Sub AvvioCreaLaFinestraPrincipaleConIMenuDeiDatiDisattivati()
+        ' A fresh main window, as at the program's start.
+        TraveFon_2011.My.MyProject.Forms.TraveFon = Nothing
         Dim App As New TraveFon_2011.My.MyApplication()
         Dim Crea = GetType(TraveFon_2011.My.MyApplication).GetMethod("OnCreateMainForm", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Crea.Invoke(App, Nothing)

@@ -2,6 +2,7 @@ Public Class DatiTest
 
     <Fact>
     Public Sub DatiGeneraliOkMemorizzaIValori()
+        DatiDaSalvare = False
         Principale.NuovoToolStripMenuItem.PerformClick()
         Con(Sub() Principale.DatiGeneraliToolStripMenuItem.PerformClick(),
             Sub(f)
