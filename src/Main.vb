@@ -173,6 +173,7 @@ Module Main
             DGV.Rows.RemoveAt(0)
         Next
     End Sub
+
     ''' <summary>
     ''' Empties the text before each new report.
     ''' </summary>
