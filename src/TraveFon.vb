@@ -116,6 +116,7 @@ Public Class TraveFon
         End If
         If S.FileName() <> "" Then
             FileOut = S.FileName()
+            FileRis = FileOut
             ' The output is recomputed before saving, so the file reflects the current data, not
             ' the last results shown.
             ResetTesto(TxtOut)

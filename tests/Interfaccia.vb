@@ -36,12 +36,10 @@ Friend Module Interfaccia
                                               If Errore Is Nothing Then Errore = ex
                                           End Try
                                       End Sub)
-                ElseIf (Sopra IsNot Nothing AndAlso Sopra IsNot Ultima) OrElse (Now - Inizio).TotalSeconds > 20 Then
+                ElseIf Sopra IsNot Nothing AndAlso (Sopra IsNot Ultima OrElse (Now - Inizio).TotalSeconds > 20) Then
                     ' A window nobody expected, or one left open: close it so the test fails, not hangs.
-                    Orologio.Stop()
-                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
-                        f.Close()
-                    Next
+                    If Errore Is Nothing Then Errore = New Exception("Finestra inattesa o rimasta aperta: " & Sopra.Text)
+                    Sopra.Close()
                 End If
             End Sub
         Orologio.Start()

@@ -41,12 +41,17 @@ Public Class RisultatiTest
     Public Sub SalvaRisultatiScriveLeRigheDelRapportoNelFileOut()
         DatiEsempio({10, 500, 500})
         FileInp = "/tmp/trave.FON"
-        Dim Uscita = FileTemp("trave.OUT")
+        Dim Uscita = FileTemp("ultimi.OUT")
         Dim Proposto As String = Nothing
+        FileRis = ""
         Con(Sub() Principale.SalvaRisultatiToolStripMenuItem.PerformClick(),
             ScegliFile(Uscita, Sub(n) Proposto = n))
-        FileInp = ""
         Assert.Equal("trave.OUT", Proposto)
+        ' Saved again, the last results file is proposed, and replaced once confirmed.
+        FileInp = ""
+        Con(Sub() Principale.SalvaRisultatiToolStripMenuItem.PerformClick(),
+            ScegliFile(Uscita, Sub(n) Proposto = n), Premi("OK"))
+        Assert.Equal("ultimi.OUT", Proposto)
         Dim Scritte = File.ReadAllLines(Uscita)
         Assert.Equal(TxtOut.Righe, Scritte)
         Assert.Contains("     Lunghezza caratteristica   16.71 m", Scritte)
