@@ -35,6 +35,16 @@ Public Class AvvioTest
     End Sub
 
     <Fact>
+    Public Sub NuovoFileDatiConDatiNonSalvatiEAnnullaLiTiene()
+        DatiEsempio({10, 500, 500})
+        DatiDaSalvare = True
+        Con(Sub() Principale.NuovoToolStripMenuItem.PerformClick(), Premi("Cancel"))
+        Assert.Equal(2S, nPil)
+        Assert.True(DatiDaSalvare)
+        DatiDaSalvare = False
+    End Sub
+
+    <Fact>
     Public Sub InformazioniMostraLaVersioneEOkChiude()
         Dim Versione As String = Nothing
         Con(Sub() Principale.InfoToolStripMenuItem.PerformClick(),

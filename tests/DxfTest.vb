@@ -58,4 +58,22 @@ Public Class DxfTest
         ' End of the left overhang in case 1: M 65.8 kNm at 1 m.
         Assert.Contains(Trovate, Function(l) l(2) = 100 AndAlso Math.Abs(l(3) - (100 - 65.8 * 0.5)) < 0.1)
     End Sub
+
+    <Fact>
+    Public Sub CreaDxfRifiutaUnaScalaNullaEResta()
+        DatiEsempio({10, 500, 500})
+        Dim Aperto As Boolean
+        Con(Sub() Principale.CreaFileDXFToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Scrivi(f, "ScalaVTxt", "0")
+                Premi("Crea DXF")(f)
+            End Sub,
+            Premi("OK"),
+            Sub(f)
+                Aperto = f.Visible
+                Premi("Annulla")(f)
+            End Sub)
+        Assert.True(Aperto)
+        Assert.Equal(200.0!, ScalaV)
+    End Sub
 End Class
