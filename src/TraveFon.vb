@@ -215,6 +215,14 @@ Public Class TraveFon
                 DatiDaSalvare = False
             End If
         End While
+        ' On Mono the message boxes stay owned by the form that showed them, and after End they
+        ' are finalized when their owner can no longer be laid out: dispose the owners first.
+        If ok Then
+            DatGenFrm = Nothing
+            LungFrm = Nothing
+            CreaDxfFrm = Nothing
+            Dispose()
+        End If
         Return ok
     End Function
 

@@ -24,15 +24,20 @@ Public Class ChiusuraTest
     Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal Schermo As IntPtr) As Integer
 
     Private Shared Function Esegui(ByVal Programma As String, ByVal Argomenti As String) As Process
-        Return Process.Start(New ProcessStartInfo(Programma, Argomenti) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return Process.Start(New ProcessStartInfo(Programma, Argomenti) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+    End Function
+
+    Private Shared Function Cerca(ByVal Titolo As String) As Long
+        Dim Ricerca = Esegui("xdotool", "search --sync --onlyvisible --name ""^" & Titolo & "$""")
+        Assert.True(Ricerca.WaitForExit(30000))
+        Cerca = CLng(Ricerca.StandardOutput.ReadToEnd().Split(vbLf(0))(0))
+        Threading.Thread.Sleep(1000)
     End Function
 
     Private Shared Function AvviaProgramma(ByRef Finestra As Long) As Process
         Dim Programma = Esegui("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TraveFon2011.exe") & """")
-        Dim Cerca = Esegui("xdotool", "search --sync --onlyvisible --name ""^TraveFon 2011$""")
-        Assert.True(Cerca.WaitForExit(30000))
-        Finestra = CLng(Cerca.StandardOutput.ReadToEnd().Split(vbLf(0))(0))
-        Threading.Thread.Sleep(1000)
+        Finestra = Cerca("TraveFon 2011")
         Return Programma
     End Function
 
@@ -46,6 +51,7 @@ Public Class ChiusuraTest
         If Not Finito Then Programma.Kill()
         Assert.True(Finito)
         Assert.Equal(0, Programma.ExitCode)
+        Assert.DoesNotContain("Unhandled", Programma.StandardError.ReadToEnd() & Programma.StandardOutput.ReadToEnd())
     End Sub
 
     <Fact>
@@ -55,6 +61,24 @@ Public Class ChiusuraTest
         Clic(Finestra, 29, 14)   ' File
         Clic(Finestra, 63, 105)  ' Esci
         Chiuso(Programma)
+    End Sub
+
+    <Fact>
+    Public Sub EsciDopoUnMessaggioChiudeIlProgramma()
+        ' Mono's fault at the end showed in about one exit of three, so the test exits several times.
+        For Prova = 1 To 6
+            Dim Finestra As Long
+            Dim Programma = AvviaProgramma(Finestra)
+            Clic(Finestra, 77, 14)   ' Dati
+            Clic(Finestra, 138, 39)  ' Dati generali
+            Dim Dialogo = Cerca("Dati generali")
+            Clic(Dialogo, 87, 323)   ' Ok with empty fields
+            Clic(Cerca("TraveFon2011"), 136, 51)  ' OK to the message
+            Clic(Dialogo, 264, 323)  ' Annulla
+            Clic(Finestra, 29, 14)   ' File
+            Clic(Finestra, 63, 105)  ' Esci
+            Chiuso(Programma)
+        Next
     End Sub
 
     <Fact>
