@@ -45,8 +45,21 @@ Public Class TraveFon
         dlg = New OpenFileDialog
         dlg.Filter = "File di input per TraveFon (*.FON)|*.FON"
         dlg.ShowDialog()
-        ' A cancelled dialog leaves FileName empty, so nothing is loaded.
-        If dlg.FileName <> "" Then
+        ' A cancelled dialog leaves FileName empty, so nothing is loaded. Unsaved data is first
+        ' offered for saving, as in Nuovo, and Cancel keeps it.
+        Dim ok As Boolean = dlg.FileName <> ""
+        While DatiDaSalvare And ok
+            Dim Risp As Short = MsgBox("ATTENZIONE: i dati non sono stati salvati. Vuoi farlo?", _
+                MsgBoxStyle.YesNoCancel)
+            If Risp = vbYes Then
+                GestioneScriviDati()
+            ElseIf Risp = vbCancel Then
+                ok = False
+            ElseIf Risp = vbNo Then
+                DatiDaSalvare = False
+            End If
+        End While
+        If ok Then
             FileInp = dlg.FileName
             LeggiDati()
         End If

@@ -16,7 +16,12 @@ Public Class FileDatiTest
 
             Principale.NuovoToolStripMenuItem.PerformClick()
             Assert.Equal(0S, nPil)
-            Con(Sub() Principale.ApriToolStripMenuItem.PerformClick(), ScegliFile(Percorso))
+            ' Unsaved data is offered for saving before it is replaced: Cancel keeps it, No loads.
+            DatiDaSalvare = True
+            Con(Sub() Principale.ApriToolStripMenuItem.PerformClick(), ScegliFile(Percorso), Premi("Cancel"))
+            Assert.Equal(0S, nPil)
+            Assert.True(DatiDaSalvare)
+            Con(Sub() Principale.ApriToolStripMenuItem.PerformClick(), ScegliFile(Percorso), Premi("No"))
 
             Assert.Equal(Percorso, FileInp)
             Assert.Equal({2S, 2S}, {nPil, nCC})
