@@ -269,41 +269,43 @@ Public Class TraveFon
         nf = FreeFile()
         FileOpen(nf, FileInp, OpenMode.Input)
 
-        Input(nf, nPil)
-        Input(nf, nCC)
+        Try
+            Input(nf, nPil)
+            Input(nf, nCC)
 
-        Input(nf, Btra)
-        Input(nf, Itra)
-        Input(nf, Etra)
-        Input(nf, kWnkl)
-        ReDim NumP(nPil)
-        ReDim Ltra(nPil)
-        ReDim Q(nCC)
-        ' The first dimension is fixed at 50, so pier indices above 50 are out of range.
-        ReDim Fpil(50, nCC)
-        ReDim Mpil(50, nCC)
-        For i = 1 To nPil
-            Input(nf, NumP(i))
-        Next i
-        ' Ltra holds nPil+1 values, indexed 0 to nPil, one more than the number of piers.
-        For i = 0 To nPil
-            Input(nf, Ltra(i))
-        Next i
-
-        For cc = 1 To nCC
-            Input(nf, Q(cc))
+            Input(nf, Btra)
+            Input(nf, Itra)
+            Input(nf, Etra)
+            Input(nf, kWnkl)
+            ReDim NumP(nPil)
+            ReDim Ltra(nPil)
+            ReDim Q(nCC)
+            ' The first dimension is fixed at 50, so pier indices above 50 are out of range.
+            ReDim Fpil(50, nCC)
+            ReDim Mpil(50, nCC)
             For i = 1 To nPil
-                Input(nf, Fpil(i, cc))
-                Input(nf, Mpil(i, cc))
+                Input(nf, NumP(i))
             Next i
-        Next cc
-        Input(nf, ScalaL)
-        Input(nf, ScalaM)
-        Input(nf, ScalaV)
-        Input(nf, ScalaAbb)
-        Input(nf, Dist)
+            ' Ltra holds nPil+1 values, indexed 0 to nPil, one more than the number of piers.
+            For i = 0 To nPil
+                Input(nf, Ltra(i))
+            Next i
 
-        FileClose(nf)
+            For cc = 1 To nCC
+                Input(nf, Q(cc))
+                For i = 1 To nPil
+                    Input(nf, Fpil(i, cc))
+                    Input(nf, Mpil(i, cc))
+                Next i
+            Next cc
+            Input(nf, ScalaL)
+            Input(nf, ScalaM)
+            Input(nf, ScalaV)
+            Input(nf, ScalaAbb)
+            Input(nf, Dist)
+        Finally
+            FileClose(nf)
+        End Try
 
         ' Freshly loaded data matches the file, so there is nothing to save yet.
         DatiDaSalvare = False
