@@ -91,7 +91,6 @@ Public Class LungFrm
         Dim i As Int16
 
         'controlla numero del pilastro
-        ContrNum = False
         For i = 1 To nPil
             ' Int drops any fraction; an empty cell reads as 0 and is rejected.
             NumP_(i) = Int(VirgPunt(NumPDgv.Item(0, i - 1).Value))
@@ -123,6 +122,9 @@ Public Class LungFrm
             Assegna(Ltra(i), Ltra_(i), DatiDaSalvare)
         Next
 
+        ' Cleared once the values are accepted, so that a rejected value keeps the relabelling;
+        ' the rows removed below must not be relabelled.
+        ContrNum = False
         'cancella le righe vuote
         EliminaRighe(LungDgv, CShort(nPil + 1))
         ' Both grids end empty, so the rows that Load inserts do not add to leftovers.
