@@ -13,8 +13,8 @@ Public Class CarichiFrm
         ' The first dimension of TmpFpil and TmpMpil is fixed at 50, so nPil above 50 would index
         ' out of range.
         ReDim TmpQ(nCC)
-        ReDim TmpFpil(50, nCC)
-        ReDim TmpMpil(50, nCC)
+        ReDim TmpFpil(nPilMax, nCC)
+        ReDim TmpMpil(nPilMax, nCC)
 
         For iDiagr = 1 To nCC
             TmpQ(iDiagr) = Q(iDiagr)

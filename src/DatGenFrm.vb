@@ -31,8 +31,8 @@ Public Class DatGenFrm
             MsgBox("Attenzione: indicare un valore maggiore di 0")
             Exit Sub
         End If
-        If npili > 50 Then
-            MsgBox("Attenzione: il massimo numero previsto di pilastri è" + Str(50))
+        If npili > nPilMax Then
+            MsgBox("Attenzione: il massimo numero previsto di pilastri è" + Str(nPilMax))
             Exit Sub
         End If
 
@@ -46,12 +46,12 @@ Public Class DatGenFrm
         Assegna(Etra, ei, DatiDaSalvare)
         Assegna(kWnkl, kWnkli, DatiDaSalvare)
         ReDim Preserve Ltra(nPil + 1) 'array di   nPil+2 elementi 
-        ReDim Preserve NumP(50)
+        ReDim Preserve NumP(nPilMax)
         ReDim Preserve Q(nCC)
         ' ReDim Preserve may resize only the last dimension, so the first stays fixed at 50, the
         ' column limit checked above.
-        ReDim Preserve Fpil(50, nCC)
-        ReDim Preserve Mpil(50, nCC)
+        ReDim Preserve Fpil(nPilMax, nCC)
+        ReDim Preserve Mpil(nPilMax, nCC)
 
         TraveFon.AttivaMenu()
         Me.Close()

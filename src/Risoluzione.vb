@@ -109,9 +109,9 @@ For I1 = 0 To nPil
   If I1 = 0 Or I1 = nPil Then 'Valutazione sbalzo
     ' StampaRisultati repeats these counts and prints every tenth point, so NS must stay a
     ' multiple of 10 and match there.
-    NS = 20
+    NS = nPunSba
   Else   '              Valutazione campate
-    NS = 50
+    NS = nPunCam
   End If
   ' Calcolo delle sollecitazioni nel sottofondo con ascissa z
   For j = 0 To NS
@@ -358,9 +358,9 @@ AggiungiRiga(TxtOut, Riga)
 K = -1
 For I1 = 0 To IZ
   If I1 = 0 Or I1 = IZ Then
-    NS = 20
+    NS = nPunSba
   Else
-    NS = 50
+    NS = nPunCam
   End If
   ' A zero-length segment prints nothing but still skips its NS+1 points, so K stays aligned.
   If Ltra(I1) > 0 Then

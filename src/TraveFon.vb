@@ -5,7 +5,7 @@ Public Class TraveFon
     Private Sub TraveFon_Load(ByVal sender As System.Object, _
                         ByVal e As System.EventArgs) Handles MyBase.Load
 
-        VersLbl.Text = "versione 2.1.a del 06.11"
+        VersLbl.Text = Vers
         DatiDaSalvare = False
     End Sub
 
@@ -33,8 +33,8 @@ Public Class TraveFon
             ' With zero piers and zero cases the arrays shrink to one element, and the first
             ' dimension of Fpil and Mpil stays at 50.
             ReDim Ltra(nPil)
-            ReDim Fpil(50, nCC)
-            ReDim Mpil(50, nCC)
+            ReDim Fpil(nPilMax, nCC)
+            ReDim Mpil(nPilMax, nCC)
             AttivaMenu()
         End If
     End Sub
@@ -281,8 +281,8 @@ Public Class TraveFon
             ReDim Ltra(nPil)
             ReDim Q(nCC)
             ' The first dimension is fixed at 50, so pier indices above 50 are out of range.
-            ReDim Fpil(50, nCC)
-            ReDim Mpil(50, nCC)
+            ReDim Fpil(nPilMax, nCC)
+            ReDim Mpil(nPilMax, nCC)
             For i = 1 To nPil
                 Input(nf, NumP(i))
             Next i
@@ -385,9 +385,9 @@ Public Class TraveFon
         pun = -1
         For i = 0 To Trave.nPil
             If i = 0 Or i = Trave.nPil Then
-                nelem = 20
+                nelem = nPunSba
             Else
-                nelem = 50
+                nelem = nPunCam
             End If
             For j = 0 To nelem
                 pun = pun + 1

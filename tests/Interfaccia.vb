@@ -90,8 +90,8 @@ Friend Module Interfaccia
         NumP = {0, 1, 2}
         Ltra = {1, 6, 1}
         ReDim Q(nCC)
-        ReDim Fpil(50, nCC)
-        ReDim Mpil(50, nCC)
+        ReDim Fpil(nPilMax, nCC)
+        ReDim Mpil(nPilMax, nCC)
         For cc = 1 To nCC
             Q(cc) = Carichi(cc - 1)(0)
             Fpil(1, cc) = Carichi(cc - 1)(1)
