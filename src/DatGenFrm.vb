@@ -22,10 +22,10 @@ Public Class DatGenFrm
 
         ' Val returns 0 for text that does not start with a number, so such input fails the
         ' positive check.
-        bi = CDbl(Val(VirgPunt(BtraTxt.Text)))
-        ii = CDbl(Val(VirgPunt(ItraTxt.Text)))
-        ei = CDbl(Val(VirgPunt(EtraTxt.Text)))
-        kWnkli = CDbl(Val(VirgPunt(kWnklTxt.Text)))
+        bi = Val(VirgPunt(BtraTxt.Text))
+        ii = Val(VirgPunt(ItraTxt.Text))
+        ei = Val(VirgPunt(EtraTxt.Text))
+        kWnkli = Val(VirgPunt(kWnklTxt.Text))
 
         If npili < 1 Or ncci < 1 Or bi <= 0 Or ii <= 0 Or ei <= 0 Or kWnkli <= 0 Then
             MsgBox("Attenzione: indicare un valore maggiore di 0")

@@ -126,7 +126,7 @@ Public Class LungFrm
         ' the rows removed below must not be relabelled.
         ContrNum = False
         'cancella le righe vuote
-        EliminaRighe(LungDgv, CShort(nPil + 1))
+        EliminaRighe(LungDgv, nPil + 1)
         ' Both grids end empty, so the rows that Load inserts do not add to leftovers.
         EliminaRighe(NumPDgv, nPil)
 
@@ -149,7 +149,7 @@ Public Class LungFrm
         ContrNum = False
         ' True only when neither button has already emptied the grids.
         If RigheDaEliminare Then
-            EliminaRighe(LungDgv, CShort(nPil + 1))
+            EliminaRighe(LungDgv, nPil + 1)
             EliminaRighe(NumPDgv, nPil)
         End If
         RigheDaEliminare = False
