@@ -7,7 +7,7 @@ Public Class CarichiFrm
 
     Private Sub Carichi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim p As Point
-        Dim AltDat, VarPar As Short
+        Dim AltDat, AltMax As Short
         Dim iPil, iDiagr As Short
 
         ' The first dimension of TmpFpil and TmpMpil is fixed at 50, so nPil above 50 would index
@@ -24,15 +24,15 @@ Public Class CarichiFrm
             Next iPil
         Next iDiagr
 
-        VarPar = 450
+        AltMax = 450
         ' Grid height is one 22-pixel row per column plus the header, capped at 450. For example,
         ' nPil = 3 gives 22*4+15 = 103.
-        AltDat = Math.Min(22 * (nPil + 1) + 15, VarPar)
+        AltDat = Math.Min(22 * (nPil + 1) + 15, AltMax)
 
         With CarichiDgv
             .Width = 303
             ' At the cap a vertical scrollbar appears, so the last column gives up its width.
-            If AltDat = VarPar Then
+            If AltDat = AltMax Then
                 .Columns.Item(2).Width = 100 - SystemInformation.VerticalScrollBarWidth
             Else
                 .Columns.Item(2).Width = 100
@@ -113,16 +113,16 @@ Public Class CarichiFrm
     End Sub
     Private Sub VisualizzaQFM()
         Dim iPil As Short
-        Dim StrQDiagrCorr, StrFpiliDiagrCorr, StrMfiliDiagrCorr As String
+        Dim StrQDiagrCorr, StrFpiliDiagrCorr, StrMpiliDiagrCorr As String
 
         NumDiagrLbl.Text = "Condizione di carico" & Str(nDiagr)
         StrQDiagrCorr = IIf(TmpQ(nDiagr) = 0, "", Str(TmpQ(nDiagr)))
 
         For iPil = 1 To nPil
             StrFpiliDiagrCorr = IIf(TmpFpil(iPil, nDiagr) = 0, "", Str(TmpFpil(iPil, nDiagr)))
-            StrMfiliDiagrCorr = IIf(TmpMpil(iPil, nDiagr) = 0, "", Str(TmpMpil(iPil, nDiagr)))
+            StrMpiliDiagrCorr = IIf(TmpMpil(iPil, nDiagr) = 0, "", Str(TmpMpil(iPil, nDiagr)))
             CarichiDgv.Item(0, iPil - 1).Value = StrFpiliDiagrCorr
-            CarichiDgv.Item(1, iPil - 1).Value = StrMfiliDiagrCorr
+            CarichiDgv.Item(1, iPil - 1).Value = StrMpiliDiagrCorr
         Next iPil
 
         QTxt.Text = StrQDiagrCorr

@@ -158,7 +158,7 @@ Public Class LungFrm
     ''' <summary>
     ''' Relabels the spans each time the user enters a column-number cell.
     ''' </summary>
-    Private Sub NumPDgv_CellContent(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles NumPDgv.CellEnter
+    Private Sub NumPDgv_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles NumPDgv.CellEnter
         If ContrNum Then NumerazioneTratti()
     End Sub
 

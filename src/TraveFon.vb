@@ -97,10 +97,10 @@ Public Class TraveFon
         ' This must run before Winkler, because it rebuilds Trave and CondCar from the current
         ' data.
         DatiInStruttura()
-        Dim Lambda As Single
+        Dim LungK As Single
         ' pi/Lambda is a length along the beam, printed next to Lambda itself.
-        Lambda = 3.14159 / Trave.Lambda
-        StampaDatiGeo(Trave.Btra, Trave.Itra, Trave.Etra, Trave.nPil, Trave.NumP, Trave.Ltra, Trave.kWnkl, Trave.Lambda, Lambda)
+        LungK = 3.14159 / Trave.Lambda
+        StampaDatiGeo(Trave.Btra, Trave.Itra, Trave.Etra, Trave.nPil, Trave.NumP, Trave.Ltra, Trave.kWnkl, Trave.Lambda, LungK)
         Winkler(Trave, nCC, CondCar)
         RisultatiFrm.ShowDialog()
 
@@ -109,7 +109,7 @@ Public Class TraveFon
     Private Sub SalvaRisultatiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvaRisultatiToolStripMenuItem.Click
         Dim S As SaveFileDialog = New SaveFileDialog
         Dim ss As String
-        Dim Lambda As Single
+        Dim LungK As Single
         ' The default name is the last results file, else the input name with .OUT, else
         ' Risultati.OUT.
         If FileRis = "" Then
@@ -134,8 +134,8 @@ Public Class TraveFon
             ' the last results shown.
             ResetTesto(TxtOut)
             DatiInStruttura()
-            Lambda = 3.14159 / Trave.Lambda
-            StampaDatiGeo(Trave.Btra, Trave.Itra, Trave.Etra, Trave.nPil, Trave.NumP, Trave.Ltra, Trave.kWnkl, Trave.Lambda, Lambda)
+            LungK = 3.14159 / Trave.Lambda
+            StampaDatiGeo(Trave.Btra, Trave.Itra, Trave.Etra, Trave.nPil, Trave.NumP, Trave.Ltra, Trave.kWnkl, Trave.Lambda, LungK)
             Winkler(Trave, nCC, CondCar)
             SalvaOutput(TxtOut, FileOut)
         End If
