@@ -80,7 +80,7 @@ Friend Module Interfaccia
     End Function
 
     ''' <summary>
-    ''' The data of the report issue: piers 1 and 2, spans 1, 6, 1 m, B 1.5 m, I 0.05 m4,
+    ''' A sample beam: piers 1 and 2, spans 1, 6, 1 m, B 1.5 m, I 0.05 m4,
     ''' E 30000 MPa, k 5 N/cm3, as Dati generali, Lunghezza tratti and Carichi leave them.
     ''' </summary>
     Friend Sub DatiEsempio(ByVal ParamArray Carichi()() As Single)
