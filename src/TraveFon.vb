@@ -11,22 +11,7 @@ Public Class TraveFon
 
     Private Sub NuovoToolStripMenuItem_Click(ByVal sender As System.Object, _
                                 ByVal e As System.EventArgs) Handles NuovoToolStripMenuItem.Click
-        Dim Risp As Short
-        Dim ok As Boolean = True
-        ' GestioneScriviDati leaves DatiDaSalvare set when its dialog is cancelled, so the
-        ' question repeats until the data is saved, discarded or the action is cancelled.
-        While DatiDaSalvare And ok
-            Risp = MsgBox("ATTENZIONE: i dati non sono stati salvati. Vuoi farlo?", _
-                MsgBoxStyle.YesNoCancel)
-            If Risp = vbYes Then
-                GestioneScriviDati()
-            ElseIf Risp = vbCancel Then
-                ok = False
-            ElseIf Risp = vbNo Then
-                DatiDaSalvare = False
-            End If
-        End While
-        If ok Then
+        If OffriSalvataggio(MsgBoxStyle.YesNoCancel) Then
             FileInp = ""
             nPil = 0
             nCC = 0
@@ -47,19 +32,7 @@ Public Class TraveFon
         dlg.ShowDialog()
         ' A cancelled dialog leaves FileName empty, so nothing is loaded. Unsaved data is first
         ' offered for saving, as in Nuovo, and Cancel keeps it.
-        Dim ok As Boolean = dlg.FileName <> ""
-        While DatiDaSalvare And ok
-            Dim Risp As Short = MsgBox("ATTENZIONE: i dati non sono stati salvati. Vuoi farlo?", _
-                MsgBoxStyle.YesNoCancel)
-            If Risp = vbYes Then
-                GestioneScriviDati()
-            ElseIf Risp = vbCancel Then
-                ok = False
-            ElseIf Risp = vbNo Then
-                DatiDaSalvare = False
-            End If
-        End While
-        If ok Then
+        If dlg.FileName <> "" AndAlso OffriSalvataggio(MsgBoxStyle.YesNoCancel) Then
             FileInp = dlg.FileName
             LeggiDati()
         End If
@@ -208,18 +181,17 @@ Public Class TraveFon
         End If
     End Sub
 
-    Private Function EffettuaChiusura(ByVal canc As Boolean) As Boolean
+    ''' <summary>
+    ''' Asks whether to save unsaved data, with the buttons of Stile; False only when the answer is
+    ''' Cancel.
+    ''' </summary>
+    Private Function OffriSalvataggio(ByVal Stile As MsgBoxStyle) As Boolean
+        Dim Risp As Short
         Dim ok As Boolean = True
+        ' GestioneScriviDati leaves DatiDaSalvare set when its dialog is cancelled, so the
+        ' question repeats until the data is saved, discarded or the action is cancelled.
         While DatiDaSalvare And ok
-            Dim Risp As Short
-            If canc Then
-                Risp = MsgBox("ATTENZIONE: i dati non sono stati salvati. Vuoi farlo?", _
-                    MsgBoxStyle.YesNoCancel)
-            Else
-                Risp = MsgBox("ATTENZIONE: i dati non sono stati salvati. Vuoi farlo?", _
-                    MsgBoxStyle.YesNo)
-            End If
-
+            Risp = MsgBox("ATTENZIONE: i dati non sono stati salvati. Vuoi farlo?", Stile)
             If Risp = vbYes Then
                 GestioneScriviDati()
             ElseIf Risp = vbCancel Then
@@ -228,6 +200,11 @@ Public Class TraveFon
                 DatiDaSalvare = False
             End If
         End While
+        Return ok
+    End Function
+
+    Private Function EffettuaChiusura(ByVal canc As Boolean) As Boolean
+        Dim ok As Boolean = OffriSalvataggio(If(canc, MsgBoxStyle.YesNoCancel, MsgBoxStyle.YesNo))
         ' On Mono the message boxes stay owned by the form that showed them, and after End they
         ' are finalized when their owner can no longer be laid out: dispose the owners first.
         If ok Then
