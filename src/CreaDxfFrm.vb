@@ -83,9 +83,7 @@ Public Class CreaDxfFrm
         Dim Dxasc As Single
         ' The diagrams are drawn from results computed from the current data, as Salva risultati
         ' does.
-        ResetTesto(TxtOut)
-        TraveFon.DatiInStruttura()
-        Winkler(Trave, nCC, CondCar)
+        TraveFon.Risolvi()
         'scala usate nel grafico dxf
         Dxasc = 100                 'coordinata verticale dell'asse x
         'inizio caricamento array delle coordinate

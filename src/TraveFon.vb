@@ -65,16 +65,7 @@ Public Class TraveFon
 
     Private Sub RisultatiToolStripMenuItem_Click(ByVal sender As System.Object, _
                                 ByVal e As System.EventArgs) Handles RisultatiToolStripMenuItem.Click
-
-        ResetTesto(TxtOut)
-        ' This must run before Winkler, because it rebuilds Trave and CondCar from the current
-        ' data.
-        DatiInStruttura()
-        Dim LungK As Single
-        ' pi/Lambda is a length along the beam, printed next to Lambda itself.
-        LungK = 3.14159 / Trave.Lambda
-        StampaDatiGeo(Trave.Btra, Trave.Itra, Trave.Etra, Trave.nPil, Trave.NumP, Trave.Ltra, Trave.kWnkl, Trave.Lambda, LungK)
-        Winkler(Trave, nCC, CondCar)
+        Risolvi()
         RisultatiFrm.ShowDialog()
 
     End Sub
@@ -82,7 +73,6 @@ Public Class TraveFon
     Private Sub SalvaRisultatiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvaRisultatiToolStripMenuItem.Click
         Dim S As SaveFileDialog = New SaveFileDialog
         Dim ss As String
-        Dim LungK As Single
         ' The default name is the last results file, else the input name with .OUT, else
         ' Risultati.OUT.
         If FileRis = "" Then
@@ -105,11 +95,7 @@ Public Class TraveFon
             FileRis = FileOut
             ' The output is recomputed before saving, so the file reflects the current data, not
             ' the last results shown.
-            ResetTesto(TxtOut)
-            DatiInStruttura()
-            LungK = 3.14159 / Trave.Lambda
-            StampaDatiGeo(Trave.Btra, Trave.Itra, Trave.Etra, Trave.nPil, Trave.NumP, Trave.Ltra, Trave.kWnkl, Trave.Lambda, LungK)
-            Winkler(Trave, nCC, CondCar)
+            Risolvi()
             SalvaOutput(TxtOut, FileOut)
         End If
 
@@ -327,6 +313,21 @@ Public Class TraveFon
         ", " & VirgPuntN(Dist))
         FileClose(nf)
 
+    End Sub
+
+    ''' <summary>
+    ''' Solves every load case from the current data and fills TxtOut with the whole report.
+    ''' </summary>
+    Sub Risolvi()
+        ResetTesto(TxtOut)
+        ' This must run before Winkler, because it rebuilds Trave and CondCar from the current
+        ' data.
+        DatiInStruttura()
+        Dim LungK As Single
+        ' pi/Lambda is a length along the beam, printed next to Lambda itself.
+        LungK = 3.14159 / Trave.Lambda
+        StampaDatiGeo(Trave.Btra, Trave.Itra, Trave.Etra, Trave.nPil, Trave.NumP, Trave.Ltra, Trave.kWnkl, Trave.Lambda, LungK)
+        Winkler(Trave, nCC, CondCar)
     End Sub
 
     Sub DatiInStruttura()
